@@ -37,14 +37,18 @@ Public Class Form1
         Cmd = New System.Data.SqlServerCe.SqlCeCommand '読み込み用コマンド
         Cmd.CommandText = "SELECT ALL * FROM Test" 'SQL命令
         Cmd.Connection = Conn   'コネクション指定
-        Reader = Cmd.ExecuteReader() 'SQL文実行
-        ' Clearing first makes the list show only the rows from this read.
-        ListBox1.Items.Clear()
-        Do While Reader.Read() = True
-            ' Each row becomes "ID:Name"; for example, ID 7 and Name abc show as "7:abc".
-            ListBox1.Items.Add(Reader("ID") & ":" & Reader("Name"))
-        Loop
-        Reader.Close()
+        Try
+            Reader = Cmd.ExecuteReader() 'SQL文実行
+            ' Clearing first makes the list show only the rows from this read.
+            ListBox1.Items.Clear()
+            Do While Reader.Read() = True
+                ' Each row becomes "ID:Name"; for example, ID 7 and Name abc show as "7:abc".
+                ListBox1.Items.Add(Reader("ID") & ":" & Reader("Name"))
+            Loop
+        Finally
+            If Reader IsNot Nothing Then Reader.Close()
+            Cmd.Dispose()
+        End Try
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
@@ -56,6 +60,7 @@ Public Class Form1
         Cmd.Parameters.AddWithValue("@Name", TextBox1.Text)
         Cmd.Connection = Conn  'コネクション指定
         Cmd.ExecuteNonQuery()
+        Cmd.Dispose()
 
     End Sub
 

@@ -47,6 +47,10 @@ Namespace System.Data.SqlServerCe
         Public Function ExecuteNonQuery() As Integer
             Return Inner.ExecuteNonQuery()
         End Function
+
+        Public Sub Dispose()
+            Inner.Dispose()
+        End Sub
     End Class
 
     Public Class SqlCeParameterCollection
